@@ -60,6 +60,7 @@ Public Class TextDataIO
             Return douValue
         End Get
         Set(ByVal newValue As Double)
+            ValueText = newValue.ToString()
         End Set
     End Property
 
