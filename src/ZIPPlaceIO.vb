@@ -46,8 +46,9 @@ Public Class ZIPPlaceIO
             Return TextBox_ZIP.Text + ";" + TextBox_Place.Text
         End Get
         Set(ByVal newValue As String)
-            ' newValue must contain a ';'; any text after a second ';' is dropped.
-            Dim aTemp() As String = newValue.Split(";"c)
+            ' Text without a ';' goes to the ZIP box and empties the town; any text after a second
+            ' ';' is dropped.
+            Dim aTemp() As String = (newValue + ";").Split(";"c)
             TextBox_ZIP.Text = aTemp(0)
             TextBox_Place.Text = aTemp(1)
         End Set
@@ -123,7 +124,7 @@ Public Class ZIPPlaceIO
     End Sub
 
     Public Function ResetValueToInitial() As String
-        Dim aTemp() As String = sInitialValue.Split(";"c)
+        Dim aTemp() As String = (sInitialValue + ";").Split(";"c)
         TextBox_ZIP.Text = aTemp(0)
         TextBox_Place.Text = aTemp(1)
         UpdateTextBoxBackColor()
@@ -139,17 +140,17 @@ Public Class ZIPPlaceIO
             sInitialValue = sValue
         End If
         ' Unlike ResetValueToInitial, this does not recolour the boxes.
-        Dim aTemp() As String = sInitialValue.Split(";"c)
+        Dim aTemp() As String = (sInitialValue + ";").Split(";"c)
         TextBox_ZIP.Text = aTemp(0)
         TextBox_Place.Text = aTemp(1)
     End Sub
 
     ''' <summary>
-    ''' While mandatory, Cancel keeps focus in place, so an empty zip or town blocks leaving either
-    ''' box or the control.
+    ''' While mandatory, Cancel keeps focus in place, so an empty zip or town blocks leaving the
+    ''' control; moving between its two boxes stays free.
     ''' </summary>
     Private Sub TextDataIO_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Validating, TextBox_ZIP.Validating, TextBox_Place.Validating
-        If bMandatoryField Then
+        If bMandatoryField And sender Is Me Then
             If TextBox_ZIP.Text = "" Or TextBox_Place.Text = "" Then
                 UpdateTextBoxBackColor(True)
                 e.Cancel = True

@@ -13,6 +13,8 @@ Public Class ZIPPlaceIOTests
             Cell(c, 2).Text = "Wien"
             Assert.Equal("8000;Wien", c.ValueText)
             Assert.Equal({c}, senders)
+            c.ValueText = ""
+            Assert.Equal(";", c.ValueText)
             c.LabelText = "Ort"
             c.LabelRatioSizeType = SizeType.Absolute
             c.LabelRatio = 60
@@ -24,13 +26,18 @@ Public Class ZIPPlaceIOTests
 
     <Fact>
     Sub Z2_MandatoryPair()
-        Dim c As New ZIPPlaceIO
-        Using form = OnForm(c)
+        Dim c As New ZIPPlaceIO, other As New TextBox
+        Using form = OnForm(c, other)
             c.MandatoryColor = Color.Gold
             c.InvalidColor = Color.Red
             c.MandatoryField = True
             Assert.Equal(Color.Gold, Cell(c, 2).BackColor)
+            Cell(c, 1).Focus()
             c.ValueText = "8000;"
+            Cell(c, 2).Focus()
+            Assert.True(Cell(c, 2).Focused)
+            other.Focus()
+            Assert.True(c.ContainsFocus)
             Assert.False(form.ValidateChildren())
             Assert.Equal(Color.Red, Cell(c, 1).BackColor)
             Assert.Equal(Color.Red, Cell(c, 2).BackColor)
@@ -50,6 +57,11 @@ Public Class ZIPPlaceIOTests
         c.SetInitialValue(Nothing)
         c.ValueText = ";"
         Assert.Equal("1010;Wien", c.ResetValueToInitial())
+        c.SetInitialValue("8000")
+        Assert.Equal("8000;", c.ValueText)
+        c.ValueText = ";"
+        c.ResetValueToInitial()
+        Assert.Equal("8000;", c.ValueText)
     End Sub
 
 End Class
