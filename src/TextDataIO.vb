@@ -145,7 +145,7 @@ Public Class TextDataIO
     End Sub
 
     ''' <summary>
-    ''' This handler and TextBox_SelectedIndexChanged both run on every text change.
+    ''' This handler and RaiseValueTextChanged both run on every text change.
     ''' </summary>
     Private Sub TextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox.TextChanged
         ValidateInput()
@@ -218,7 +218,7 @@ Public Class TextDataIO
     ''' <summary>
     ''' Passes the inner TextBox as sender, not this control.
     ''' </summary>
-    Private Sub TextBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox.TextChanged
+    Private Sub RaiseValueTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox.TextChanged
         RaiseEvent ValueTextChanged(sender, e)
     End Sub
 

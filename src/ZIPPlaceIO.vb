@@ -149,7 +149,7 @@ Public Class ZIPPlaceIO
     ''' While mandatory, Cancel keeps focus in place, so an empty zip or town blocks leaving the
     ''' control; moving between its two boxes stays free.
     ''' </summary>
-    Private Sub TextDataIO_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Validating, TextBox_ZIP.Validating, TextBox_Place.Validating
+    Private Sub ZIPPlaceIO_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Validating, TextBox_ZIP.Validating, TextBox_Place.Validating
         If bMandatoryField And sender Is Me Then
             If TextBox_ZIP.Text = "" Or TextBox_Place.Text = "" Then
                 UpdateTextBoxBackColor(True)
