@@ -5,9 +5,9 @@ Public Class TextDataIO
     Private sInitialValue As String
     Private cDefaultColor As Color, cMandatoryColor As Color, cInvalidColor As Color
     ''' <summary>
-    ''' Chr(34) is the double quotation mark; ValidateInput strips it from the input.
+    ''' The double quotation mark; ValidateInput strips it from the input.
     ''' </summary>
-    Private cInvalidChar As Char = Chr(34) ' hochkommatta
+    Private cInvalidChar As Char = ControlChars.Quote ' hochkommatta
 
     Public Property MandatoryField() As Boolean
         Get
