@@ -1,7 +1,7 @@
 Public Class TextDataIOTests
 
     <Fact>
-    Sub T1_LabelledEntry()
+    Sub LabelledEntry()
         Dim c As New TextDataIO
         Using form = OnForm(c)
             Dim box As TextBox = Cell(c, 1)
@@ -25,7 +25,7 @@ Public Class TextDataIOTests
     End Sub
 
     <Fact>
-    Sub T2_Number()
+    Sub Number()
         Dim c As New TextDataIO
         Dim raised = 0
         AddHandler c.ValueTextChanged, Sub() raised += 1
@@ -38,7 +38,7 @@ Public Class TextDataIOTests
     End Sub
 
     <Fact>
-    Sub T3_MandatoryField()
+    Sub MandatoryField()
         Dim c As New TextDataIO, other As New TextBox
         Using form = OnForm(c, other)
             Dim box As TextBox = Cell(c, 1)
@@ -76,7 +76,7 @@ Public Class TextDataIOTests
     End Sub
 
     <Fact>
-    Sub T4_ForbiddenCharacter()
+    Sub ForbiddenCharacter()
         Dim c As New TextDataIO
         Dim warnings = 0
         Using timer As New Timer With {.Interval = 200}
@@ -98,7 +98,7 @@ Public Class TextDataIOTests
     End Sub
 
     <Fact>
-    Sub T5_InitialValue()
+    Sub InitialValue()
         Dim c As New TextDataIO
         Using form = OnForm(c)
             ' The empty initial value: resetting changes no text, yet recolours the invalid box.

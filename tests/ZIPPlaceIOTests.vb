@@ -1,7 +1,7 @@
 Public Class ZIPPlaceIOTests
 
     <Fact>
-    Sub Z1_ZipAndTown()
+    Sub ZipAndTown()
         Dim c As New ZIPPlaceIO
         Using form = OnForm(c)
             Dim senders As New List(Of Object)
@@ -25,7 +25,7 @@ Public Class ZIPPlaceIOTests
     End Sub
 
     <Fact>
-    Sub Z2_MandatoryPair()
+    Sub MandatoryPair()
         Dim c As New ZIPPlaceIO, other As New TextBox
         Using form = OnForm(c, other)
             c.MandatoryColor = Color.Gold
@@ -47,7 +47,7 @@ Public Class ZIPPlaceIOTests
     End Sub
 
     <Fact>
-    Sub Z3_InitialValue()
+    Sub InitialValue()
         Dim c As New ZIPPlaceIO
         c.SetInitialValue("8000;Graz")
         c.ValueText = "1010;Wien"
