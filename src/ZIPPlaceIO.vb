@@ -149,8 +149,8 @@ Public Class ZIPPlaceIO
     ''' While mandatory, Cancel keeps focus in place, so an empty zip or town blocks leaving the
     ''' control; moving between its two boxes stays free.
     ''' </summary>
-    Private Sub ZIPPlaceIO_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Validating, TextBox_ZIP.Validating, TextBox_Place.Validating
-        If bMandatoryField And sender Is Me Then
+    Private Sub ZIPPlaceIO_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Validating
+        If bMandatoryField Then
             If TextBox_ZIP.Text = "" Or TextBox_Place.Text = "" Then
                 UpdateTextBoxBackColor(True)
                 e.Cancel = True
